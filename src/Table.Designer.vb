@@ -180,7 +180,7 @@ Partial Class Table
         Me.ViewCardsPlayedToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NumberWonLostToolStripMenuItem, Me.DeleteStatisticsToolStripMenuItem})
         Me.ViewCardsPlayedToolStripMenuItem.Name = "ViewCardsPlayedToolStripMenuItem"
         Me.ViewCardsPlayedToolStripMenuItem.ShortcutKeyDisplayString = "F4"
-        Me.ViewCardsPlayedToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F2
+        Me.ViewCardsPlayedToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F4
         Me.ViewCardsPlayedToolStripMenuItem.Size = New System.Drawing.Size(99, 20)
         Me.ViewCardsPlayedToolStripMenuItem.Text = "Game Statistics"
         '

@@ -734,7 +734,6 @@ Public Class Table
             ' Only Yes starts a new game. No and Cancel keep the current game.
             Response = MessageBox.Show(My.Settings.PlayerName + " you are in the middle of a game, are you sure you wish to start a new one?", "Confirm you wish to start a new game.", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
             If Response = Windows.Forms.DialogResult.Yes Then
-                PlayTheGame()
             Else
                 Exit Sub
             End If
