@@ -159,6 +159,10 @@ Module ModVars
         GameNumber += 1
         Dim Game As Integer = GameNumber
         GameStarted = True
+        ' Nothing waits on the player now: a game this one replaces may have been waiting.
+        PlayersTurn = False
+        PlayerIsBidding = False
+        Table.CmdNextTrick.Visible = False
         TeamPoints(1) = 0
         TeamPoints(2) = 0
         Table.PrintUnits()

@@ -12,16 +12,22 @@ Friend Module Player
     Public Answers As New Queue(Of String)
     ''' <summary>The titles of the dialogs answered, in order.</summary>
     Public Captions As New List(Of String)
+    ''' <summary>The messages of the message boxes answered, in order.</summary>
+    Public Messages As New List(Of String)
     ''' <summary>South bids with a black card when True, with a red card when False.</summary>
     Public BidBlack As Boolean
     ''' <summary>Runs when South is asked to bid, before the bid card is clicked.</summary>
     Public OnBid As Action
+    ''' <summary>Picks South's card in place of ChooseCard while it is set.</summary>
+    Public Chooser As Func(Of Integer)
     ''' <summary>Runs on each dialog before it is answered.</summary>
     Public OnDialog As Action(Of Form)
 
     Private Work As New Concurrent.BlockingCollection(Of Action)
     Private GameThread As Threading.Thread
     Private WithEvents Clock As Timer
+    Private Pending As Boolean
+    Private LastMove As Date
 
     ''' <summary>
     ''' Runs Action on the one thread that owns the game's forms, and throws what it throws.
@@ -66,6 +72,25 @@ Friend Module Player
         Return T
     End Function
 
+    ''' <summary>
+    ''' Closes the table and opens it again, as a restart of the program would.
+    ''' </summary>
+    Public Function Restart() As Table
+        Global.MinnesotaWhist.My.MyProject.Forms.Table = Nothing
+        Return TheTable()
+    End Function
+
+    ''' <summary>Forgets the answers, hooks and dialogs of the test before.</summary>
+    Public Sub Forget()
+        Answers.Clear()
+        Captions.Clear()
+        Messages.Clear()
+        BidBlack = False
+        OnBid = Nothing
+        Chooser = Nothing
+        OnDialog = Nothing
+    End Sub
+
     Public Sub ClickCard(ByVal Index As Integer)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(TheCards(Index), {EventArgs.Empty})
     End Sub
@@ -95,6 +120,8 @@ Friend Module Player
 
     Private Sub Answer(ByVal Dialog As Form)
         Captions.Add(Dialog.Text)
+        Dim Message = Dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        If Message IsNot Nothing Then Messages.Add(CStr(Message.GetValue(Dialog)))
         If OnDialog IsNot Nothing Then OnDialog(Dialog)
         Dim Reply As String = If(Answers.Count > 0, Answers.Dequeue(), "OK")
         Dim Buttons = AllControls(Dialog).OfType(Of Button)().ToList()
@@ -108,20 +135,33 @@ Friend Module Player
         Pressed.PerformClick()
     End Sub
 
+    ''' <summary>
+    ''' Each move is posted to run after the tick, as a click would arrive, since the timer does
+    ''' not tick again while its own tick runs; like a person, it waits a moment between two moves.
+    ''' </summary>
     Private Sub Clock_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Clock.Tick
-        For Each Dialog In Application.OpenForms.Cast(Of Form)().ToList()
-            If Dialog.Visible AndAlso Dialog.Modal Then
-                Answer(Dialog)
-                Return
-            End If
-        Next
+        If Pending OrElse (Date.Now - LastMove).TotalMilliseconds < 60 Then Return
         Dim T As Table = Global.MinnesotaWhist.My.MyProject.Forms.Table
-        If T.CmdNextTrick.Visible Then
-            T.CmdNextTrick.PerformClick()
+        Dim Move As Action = Nothing
+        Dim Dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(F) F.Visible AndAlso F.Modal)
+        If Dialog IsNot Nothing Then
+            Move = Sub() Answer(Dialog)
+        ElseIf T.CmdNextTrick.Visible Then
+            Move = Sub() T.CmdNextTrick.PerformClick()
         ElseIf PlayersTurn Then
-            If PlayerIsBidding AndAlso OnBid IsNot Nothing Then OnBid()
-            ClickCard(ChooseCard())
+            Move = Sub()
+                       If PlayerIsBidding AndAlso OnBid IsNot Nothing Then OnBid()
+                       If PlayersTurn Then ClickCard(If(Chooser Is Nothing, ChooseCard(), Chooser()))
+                   End Sub
         End If
+        If Move Is Nothing Then Return
+        Pending = True
+        Dim Target As Control = If(Dialog, T)
+        Target.BeginInvoke(Sub()
+                               Pending = False
+                               LastMove = Date.Now
+                               Move()
+                           End Sub)
     End Sub
 
 End Module
