@@ -119,6 +119,17 @@ Module ModVars
         If Game <> GameNumber Then Throw New GameReplacedException()
     End Sub
 
+    ''' <summary>
+    ''' Lets South click a card and waits until card_Click has taken it.
+    ''' </summary>
+    Private Sub WaitForSouth()
+        PlayersTurn = True
+        Table.SetPlayerCursorToHand(True)
+        WaitForAction()
+        PlayersTurn = False
+        Table.SetPlayerCursorToHand(False)
+    End Sub
+
     Public Sub CardSndSlow()
         If Not My.Settings.NoSound Then
             My.Computer.Audio.Play(My.Resources.CardSound, AudioPlayMode.WaitToComplete)
@@ -153,7 +164,7 @@ Module ModVars
     End Sub
 
     ''' <summary>
-    ''' Plays games' hands until a side has 13 points, then counts the game won in the statistics.
+    ''' Plays hands until a side has 13 points, then counts the game won in the statistics.
     ''' </summary>
     Public Sub PlayTheGame()
         GameNumber += 1
@@ -233,11 +244,7 @@ Module ModVars
     Public Sub Bids()
         Table.LblInfo.Text = My.Settings.PlayerName + " please bid: click a black card to play high or a red card to play low."
         PlayerIsBidding = True
-        PlayersTurn = True
-        Table.SetPlayerCursorToHand(True)
-        WaitForAction()
-        PlayersTurn = False
-        Table.SetPlayerCursorToHand(False)
+        WaitForSouth()
         ' A black card: card_Click has played the hand already.
         If PlayingToWin Then Exit Sub
 
@@ -276,11 +283,8 @@ Module ModVars
                     Dim Who As Players = CType((Leader + Place - 1) Mod 4, Players)
                     If Who = Players.South Then
                         PlayerLeading = Leader
-                        PlayersTurn = True
-                        Table.SetPlayerCursorToHand(True)
-                        WaitForAction()
-                        PlayersTurn = False
-                        Table.SetPlayerCursorToHand(False)
+                        Table.LblInfo.Text = My.Settings.PlayerName + " it is your turn: click a card to play."
+                        WaitForSouth()
                     ElseIf PlayingToWin Then
                         Select Case Place
                             Case 1 : StrategyFirstCardToWin(Who)

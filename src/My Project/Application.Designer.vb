@@ -13,6 +13,9 @@ Namespace My
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
+            ' The forms' labels draw their text through GDI+, as Mono draws the bordered name labels
+            ' with no text otherwise.
+            Global.System.Windows.Forms.Application.SetCompatibleTextRenderingDefault(True)
             Me.MainForm = Global.MinnesotaWhist.Table
         End Sub
 
