@@ -20,7 +20,6 @@ Public Class Table
         Select Case MessageBox.Show(My.Settings.PlayerName + " are you sure you want to leave the game?", "Minnesota Whist", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             Case Windows.Forms.DialogResult.Yes
 
-                Application.Exit()
                 End
 
             Case Windows.Forms.DialogResult.No
@@ -340,7 +339,6 @@ Public Class Table
         Select Case MessageBox.Show(My.Settings.PlayerName + " are you sure you want to leave the game?", "Minnesota Whist", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             Case Windows.Forms.DialogResult.Yes
 
-                Application.Exit()
                 End
 
             Case Windows.Forms.DialogResult.No
