@@ -12,7 +12,7 @@ Public Class ExitTests
         ' CodeBase is where the program was built, beside its config and libraries (Location is
         ' the runner's shadow copy).
         Dim Script = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(Script, "(sleep 8; xdotool key Return; sleep 3; xdotool key ctrl+x; sleep 2; xdotool key Return) >/dev/null 2>&1 &" + vbLf +
+        IO.File.WriteAllText(Script, "(xdotool search --sync --name 'Minnesota Whist Registration'; sleep 1; xdotool key Return; sleep 3; xdotool key ctrl+x; sleep 2; xdotool key Return) >/dev/null 2>&1 &" + vbLf +
                              "exec timeout 50 mono """ + New Uri(GetType(Global.MinnesotaWhist.Table).Assembly.CodeBase).LocalPath + """ >/dev/null 2>&1" + vbLf)
         Using Program = Process.Start(New ProcessStartInfo("xvfb-run", "-a sh " + Script) With {.UseShellExecute = False})
             Program.WaitForExit()
