@@ -198,7 +198,7 @@ Module ModVars
                 Table.DealerWest.Visible = (Dealer = Players.West)
                 Table.DealerNorth.Visible = (Dealer = Players.North)
                 Table.DealerEast.Visible = (Dealer = Players.East)
-                Table.UpdateStatus(SeatName(Dealer) & " deals.")
+                Table.UpdateStatus(SeatName(Dealer) + " deals.")
 
                 Table.DealTheCards()
                 ' A new game started during the hand has played in its place.
@@ -208,6 +208,7 @@ Module ModVars
                 Dealer = CType((Dealer + 1) Mod 4, Players)
             Loop
         Catch ex As GameReplacedException
+            ' A new game has taken this one's place and has been played to its end.
             Exit Sub
         End Try
 
