@@ -251,9 +251,10 @@ Module ModVars
 
         Table.UpdateStatus(My.Settings.PlayerName + " bids low.")
         For Each Who As Players In {Players.West, Players.North, Players.East}
-            Dim BidCard As Short = GetLowestCardColorSuits(Who, Not BidsHigh(Who))
+            Dim High As Boolean = BidsHigh(Who)
+            Dim BidCard As Short = GetLowestCardColorSuits(Who, Not High)
             If BidCard = 0 Then
-                BidCard = GetLowestCardColorSuits(Who, BidsHigh(Who))
+                BidCard = GetLowestCardColorSuits(Who, High)
             End If
             ShowCard(Who, BidCard)
             Table.UpdateStatus(SeatName(Who) + " bids the " + Cards(BidCard).CardName)
