@@ -148,7 +148,7 @@ Friend Module Player
             Move = Sub() Answer(Dialog)
         ElseIf T.CmdNextTrick.Visible Then
             Move = Sub() T.CmdNextTrick.PerformClick()
-        ElseIf PlayersTurn Then
+        ElseIf PlayersTurn AndAlso Not ActionCompleted Then
             Move = Sub()
                        If PlayerIsBidding AndAlso OnBid IsNot Nothing Then OnBid()
                        If PlayersTurn Then ClickCard(If(Chooser Is Nothing, ChooseCard(), Chooser()))
