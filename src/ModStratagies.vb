@@ -91,8 +91,8 @@ Module Modstratagies
     End Sub
 
     ''' <summary>
-    ''' Tries to top the second card only when the second card is above the first. Otherwise it
-    ''' falls through and sheds the lowest card of the led suit.
+    ''' Tries to top the second card only when the second card followed suit above the first.
+    ''' Otherwise it falls through and sheds the lowest card of the led suit.
     ''' </summary>
     Public Sub StrategyThirdCardToWin(ByVal WhichBot As ModVars.Players)
         Dim CardNumber As Short
@@ -102,7 +102,7 @@ Module Modstratagies
             For CardNumber = 1 To 52
                 If Cards(CardNumber).Position = WhichBot Then
                     If Cards(CardNumber).TheSuit = Cards(FirstCard).TheSuit Then
-                        If Cards(SecondCard).Value > Cards(FirstCard).Value Then
+                        If Cards(SecondCard).TheSuit = Cards(FirstCard).TheSuit And Cards(SecondCard).Value > Cards(FirstCard).Value Then
                             If Cards(CardNumber).Value > Cards(SecondCard).Value Then
                                 ThirdCard = CardNumber
                                 PlayEm(WhichBot, 3)
@@ -144,10 +144,10 @@ Module Modstratagies
     Public Sub StrategyFourthCardToWin(ByVal Who As ModVars.Players)
         Dim CardNumber As Short
         If CheckHasSuit(Who, Cards(FirstCard).TheSuit) Then
-            ' An ace among the played cards ends any attempt to win, and the lowest of the led
-            ' suit is shed. Any of the three positions counts, whatever its suit.
-            If Cards(FirstCard).Value = ValueForPlaying.Ace Or Cards(SecondCard).Value = ValueForPlaying.Ace Or _
-                        Cards(ThirdCard).Value = ValueForPlaying.Ace Then
+            ' An ace of the led suit among the played cards ends any attempt to win, and the lowest
+            ' of the led suit is shed. A discarded ace cannot take the trick.
+            If Cards(FirstCard).Value = ValueForPlaying.Ace Or (Cards(SecondCard).Value = ValueForPlaying.Ace And Cards(SecondCard).TheSuit = Cards(FirstCard).TheSuit) Or _
+                        (Cards(ThirdCard).Value = ValueForPlaying.Ace And Cards(ThirdCard).TheSuit = Cards(FirstCard).TheSuit) Then
                 FourthCard = GetLowestCardSuit(Who, Cards(FirstCard).TheSuit)
                 If FourthCard > 0 Then
                     PlayEm(Who, 4)
@@ -194,6 +194,18 @@ Module Modstratagies
                 End If
                 If Cards(SecondCard).Value > Cards(FirstCard).Value Then
                     FourthCard = GetLowestCardSuit(Who, Cards(FirstCard).TheSuit)
+                    PlayEm(Who, 4)
+                    Exit Sub
+                End If
+            Else
+                ' The second card is a discard, so beat the lead, or the third card where it followed
+                ' suit and is higher.
+                If Cards(ThirdCard).TheSuit = Cards(FirstCard).TheSuit And Cards(ThirdCard).Value > Cards(FirstCard).Value Then
+                    FourthCard = GetCardBeatPrevious(Who, ThirdCard, Cards(FirstCard).TheSuit)
+                Else
+                    FourthCard = GetCardBeatPrevious(Who, FirstCard, Cards(FirstCard).TheSuit)
+                End If
+                If FourthCard > 0 Then
                     PlayEm(Who, 4)
                     Exit Sub
                 End If

@@ -13,6 +13,7 @@ Public Class Table
         Dim lgb As New LinearGradientBrush(New System.Drawing.Point(0, 0), New System.Drawing.Point(Me.Width, 23), Color.DarkGreen, Color.MediumSpringGreen)
 
         g.FillRectangle(lgb, Me.ClientRectangle)
+        lgb.Dispose()
 
     End Sub
 
@@ -101,7 +102,7 @@ Public Class Table
         'Randomize generator
         Randomize()
         'Choose a dealer
-        Dealer = CType(CInt(Rnd(3)), Players)
+        Dealer = CType(CInt(Int(Rnd() * 4)), Players)
 
         'Allow to set it a slow speed
         DelayMS = My.Settings.Speed
@@ -368,8 +369,9 @@ Public Class Table
     Private Sub EnterYourNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnterYourNameToolStripMenuItem.Click
 
         Dim s As String = "Please enter your name."
-        ' InputBox returns an empty string on Cancel, and that empty string is saved as the name.
+        ' InputBox returns an empty string on Cancel, and then the stored name is kept.
         Dim TheName As String = InputBox(s)
+        If TheName = "" Then Exit Sub
 
         My.Settings.PlayerName = TheName
         My.Settings.Save()
@@ -381,6 +383,7 @@ Public Class Table
     Private Sub EnterWestNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnterWestNameToolStripMenuItem.Click
         Dim s As String = "Please enter West's name."
         Dim TheName As String = InputBox(s)
+        If TheName = "" Then Exit Sub
 
         My.Settings.WestName = TheName
         My.Settings.Save()
@@ -390,6 +393,7 @@ Public Class Table
     Private Sub EnterNorthNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnterNorthNameToolStripMenuItem.Click
         Dim s As String = "Please enter partner's name."
         Dim TheName As String = InputBox(s)
+        If TheName = "" Then Exit Sub
 
         My.Settings.PartnerName = TheName
         My.Settings.Save()
@@ -403,6 +407,7 @@ Public Class Table
 
         Dim s As String = "Please enter East's name."
         Dim TheName As String = InputBox(s)
+        If TheName = "" Then Exit Sub
 
         My.Settings.EastName = TheName
         My.Settings.Save()
