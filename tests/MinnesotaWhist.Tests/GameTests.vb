@@ -115,6 +115,7 @@ Public Class GameTests
     Public Sub NewGameAnsweredYesReplacesTheGameInPlay()
         OnGameThread(Sub()
                          Dim T = TheTable()
+                         Captions.Clear()
                          Dim Won = MySettings.Default.NumGameWonYou + MySettings.Default.NumGamesWonThem
                          OnBid = Sub()
                                      OnBid = AddressOf LastHand

@@ -28,6 +28,7 @@ Public Class MenuTests
     Public Sub OptionsSaveSpeedAndSound()
         OnGameThread(Sub()
                          Dim T = TheTable()
+                         Captions.Clear()
                          T.SlowToolStripMenuItem.PerformClick()
                          Assert.Equal(500, New MySettings().Speed)
                          T.FastToolStripMenuItem.PerformClick()
