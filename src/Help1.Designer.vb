@@ -23,21 +23,21 @@ Partial Class Help1
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Help1))
-        Me.BeziqueRules = New System.Windows.Forms.RichTextBox()
+        Me.GameRules = New System.Windows.Forms.RichTextBox()
         Me.BtnClose = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
-        'BeziqueRules
+        'GameRules
         '
-        Me.BeziqueRules.BackColor = System.Drawing.Color.LightSkyBlue
-        Me.BeziqueRules.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.BeziqueRules.Location = New System.Drawing.Point(0, 2)
-        Me.BeziqueRules.Name = "BeziqueRules"
-        Me.BeziqueRules.ReadOnly = True
-        Me.BeziqueRules.ScrollBars = System.Windows.Forms.RichTextBoxScrollBars.Vertical
-        Me.BeziqueRules.Size = New System.Drawing.Size(872, 616)
-        Me.BeziqueRules.TabIndex = 0
-        Me.BeziqueRules.Text = ""
+        Me.GameRules.BackColor = System.Drawing.Color.LightSkyBlue
+        Me.GameRules.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GameRules.Location = New System.Drawing.Point(0, 2)
+        Me.GameRules.Name = "GameRules"
+        Me.GameRules.ReadOnly = True
+        Me.GameRules.ScrollBars = System.Windows.Forms.RichTextBoxScrollBars.Vertical
+        Me.GameRules.Size = New System.Drawing.Size(872, 616)
+        Me.GameRules.TabIndex = 0
+        Me.GameRules.Text = ""
         '
         'BtnClose
         '
@@ -60,7 +60,7 @@ Partial Class Help1
         Me.CancelButton = Me.BtnClose
         Me.ClientSize = New System.Drawing.Size(872, 653)
         Me.Controls.Add(Me.BtnClose)
-        Me.Controls.Add(Me.BeziqueRules)
+        Me.Controls.Add(Me.GameRules)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "Help1"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
@@ -68,6 +68,6 @@ Partial Class Help1
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents BeziqueRules As System.Windows.Forms.RichTextBox
+    Friend WithEvents GameRules As System.Windows.Forms.RichTextBox
     Friend WithEvents BtnClose As System.Windows.Forms.Button
 End Class

@@ -3,7 +3,7 @@ Public Class Help1
     Private Sub Help1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The rules are RTF text taken from the project resources on every load.
-        BeziqueRules.Rtf = My.Resources.MinnisotaWhistRules
+        GameRules.Rtf = My.Resources.MinnisotaWhistRules
 
     End Sub
 

@@ -24,7 +24,7 @@ Public Class DialogTests
         OnGameThread(Sub()
                          Dim T = TheTable()
                          Dim Rules As String = Nothing
-                         OnDialog = Sub(Dialog) Rules = CType(Dialog, Global.MinnesotaWhist.Help1).BeziqueRules.Text
+                         OnDialog = Sub(Dialog) Rules = CType(Dialog, Global.MinnesotaWhist.Help1).GameRules.Text
                          T.HelpToolStripMenuItem.PerformClick()
                          Assert.Equal("Minnesota Whist Help", Captions.Last())
                          Assert.Contains("There are no trumps", Rules)
