@@ -29,12 +29,12 @@ Partial Class Table
         Me.NewGameToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ExitToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.OptionsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ChangeNamesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.EnterYourNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.EnterWestNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.EnterNorthNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.EnterSouthNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.EnterEastNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AboutToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ViewCardsPlayedToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.NumberWonLostToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -98,7 +98,7 @@ Partial Class Table
         'MenuStrip1
         '
         Me.MenuStrip1.BackColor = System.Drawing.Color.Orange
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PlayToolStripMenuItem, Me.HelpToolStripMenuItem, Me.OptionsToolStripMenuItem, Me.AboutToolStripMenuItem1, Me.ViewCardsPlayedToolStripMenuItem, Me.OptionsToolStripMenuItem1})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PlayToolStripMenuItem, Me.HelpToolStripMenuItem, Me.ChangeNamesToolStripMenuItem, Me.AboutToolStripMenuItem1, Me.ViewCardsPlayedToolStripMenuItem, Me.OptionsToolStripMenuItem1})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(821, 24)
@@ -133,12 +133,12 @@ Partial Class Table
         Me.HelpToolStripMenuItem.Size = New System.Drawing.Size(61, 20)
         Me.HelpToolStripMenuItem.Text = "Help-F1"
         '
-        'OptionsToolStripMenuItem
+        'ChangeNamesToolStripMenuItem
         '
-        Me.OptionsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.EnterYourNameToolStripMenuItem, Me.EnterWestNameToolStripMenuItem, Me.EnterNorthNameToolStripMenuItem, Me.EnterSouthNameToolStripMenuItem})
-        Me.OptionsToolStripMenuItem.Name = "OptionsToolStripMenuItem"
-        Me.OptionsToolStripMenuItem.Size = New System.Drawing.Size(100, 20)
-        Me.OptionsToolStripMenuItem.Text = "Change Names"
+        Me.ChangeNamesToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.EnterYourNameToolStripMenuItem, Me.EnterWestNameToolStripMenuItem, Me.EnterNorthNameToolStripMenuItem, Me.EnterEastNameToolStripMenuItem})
+        Me.ChangeNamesToolStripMenuItem.Name = "ChangeNamesToolStripMenuItem"
+        Me.ChangeNamesToolStripMenuItem.Size = New System.Drawing.Size(100, 20)
+        Me.ChangeNamesToolStripMenuItem.Text = "Change Names"
         '
         'ToolStripMenuItem1
         '
@@ -163,11 +163,11 @@ Partial Class Table
         Me.EnterNorthNameToolStripMenuItem.Size = New System.Drawing.Size(170, 22)
         Me.EnterNorthNameToolStripMenuItem.Text = "Enter North Name"
         '
-        'EnterSouthNameToolStripMenuItem
+        'EnterEastNameToolStripMenuItem
         '
-        Me.EnterSouthNameToolStripMenuItem.Name = "EnterSouthNameToolStripMenuItem"
-        Me.EnterSouthNameToolStripMenuItem.Size = New System.Drawing.Size(170, 22)
-        Me.EnterSouthNameToolStripMenuItem.Text = "Enter East Name"
+        Me.EnterEastNameToolStripMenuItem.Name = "EnterEastNameToolStripMenuItem"
+        Me.EnterEastNameToolStripMenuItem.Size = New System.Drawing.Size(170, 22)
+        Me.EnterEastNameToolStripMenuItem.Text = "Enter East Name"
         '
         'AboutToolStripMenuItem1
         '
@@ -598,12 +598,12 @@ Partial Class Table
     Friend WithEvents NewGameToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ExitToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents OptionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChangeNamesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EnterYourNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EnterWestNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EnterNorthNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EnterSouthNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EnterEastNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AboutToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ViewCardsPlayedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LblInfo As System.Windows.Forms.Label

@@ -400,13 +400,9 @@ Public Class Table
         PrintUnits()
     End Sub
 
-    ''' <summary>
-    ''' This handler sets East's name, matching the menu text "Enter East Name".
-    ''' </summary>
-    Private Sub EnterSouthNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnterSouthNameToolStripMenuItem.Click
+    Private Sub EnterEastNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnterEastNameToolStripMenuItem.Click
 
-        Dim s As String = "Please enter East's name."
-        Dim TheName As String = InputBox(s)
+        Dim TheName As String = InputBox("Please enter East's name.")
         If TheName = "" Then Exit Sub
 
         My.Settings.EastName = TheName

@@ -14,7 +14,7 @@ Public Class MenuTests
                          T.EnterYourNameToolStripMenuItem.PerformClick()
                          T.EnterWestNameToolStripMenuItem.PerformClick()
                          T.EnterNorthNameToolStripMenuItem.PerformClick()
-                         T.EnterSouthNameToolStripMenuItem.PerformClick()
+                         T.EnterEastNameToolStripMenuItem.PerformClick()
                          Assert.Equal({"Ann", "Will", "Nora", "Ed"}, {T.LblSname.Text, T.lblWname.Text, T.LbNName.Text, T.LblEName.Text})
 
                          T = Restart()
