@@ -7,12 +7,10 @@ Friend Module ModCardFunctions
     ' ReSharper disable once InconsistentNaming
     Public Function GetLowestCardColorSuits(ByVal WhichBot As ModVars.Players, ByVal Red As Boolean) As Short
 
-        ' Red picks between diamonds and hearts, otherwise clubs and spades. In both branches
-        ' RedCard holds the first suit's card and BlackCard the second's. Each is the first card
-        ' of that suit found in index order.
-        Dim RedCard As Short = 0
-        Dim BlackCard As Short = 0
-        Dim LowestCard As Short = 0
+        ' Red picks between diamonds and hearts, otherwise clubs and spades. FirstSuitCard and
+        ' SecondSuitCard each hold the first card of their suit found in index order.
+        Dim FirstSuitCard As Short = 0
+        Dim SecondSuitCard As Short = 0
 
 
         Dim index As Short
@@ -24,7 +22,7 @@ Friend Module ModCardFunctions
 
                 If Cards(index).Position = WhichBot Then
                     If Cards(index).TheSuit = ModVars.Suits.Diamonds Then
-                        RedCard = index
+                        FirstSuitCard = index
                         Exit For
                     End If
                 End If
@@ -34,28 +32,28 @@ Friend Module ModCardFunctions
 
                 If Cards(index).Position = WhichBot Then
                     If Cards(index).TheSuit = ModVars.Suits.Hearts Then
-                        BlackCard = index
+                        SecondSuitCard = index
                         Exit For
                     End If
                 End If
             Next
 
             ' If only one of the two suits is held, its card is returned without comparing Values.
-            If RedCard = 0 And BlackCard > 0 Then
-                Return BlackCard
+            If FirstSuitCard = 0 And SecondSuitCard > 0 Then
+                Return SecondSuitCard
             End If
 
-            If RedCard > 0 And BlackCard = 0 Then
-                Return RedCard
+            If FirstSuitCard > 0 And SecondSuitCard = 0 Then
+                Return FirstSuitCard
             End If
 
             ' The lower Value is returned and a tie goes to the diamond. With neither suit held
             ' both indexes stay 0, this compares an entry with itself, and 0 is returned.
-            If Cards(RedCard).Value <= Cards(BlackCard).Value Then
-                Return RedCard
+            If Cards(FirstSuitCard).Value <= Cards(SecondSuitCard).Value Then
+                Return FirstSuitCard
             End If
 
-            Return (BlackCard)
+            Return (SecondSuitCard)
 
         End If
 
@@ -64,7 +62,7 @@ Friend Module ModCardFunctions
 
             If Cards(index).Position = WhichBot Then
                 If Cards(index).TheSuit = ModVars.Suits.Clubs Then
-                    RedCard = index
+                    FirstSuitCard = index
                     Exit For
                 End If
             End If
@@ -74,28 +72,28 @@ Friend Module ModCardFunctions
 
             If Cards(index).Position = WhichBot Then
                 If Cards(index).TheSuit = ModVars.Suits.Spades Then
-                    BlackCard = index
+                    SecondSuitCard = index
                     Exit For
                 End If
             End If
         Next
 
-        If RedCard = 0 And BlackCard > 0 Then
-            Return BlackCard
+        If FirstSuitCard = 0 And SecondSuitCard > 0 Then
+            Return SecondSuitCard
         End If
 
-        If RedCard > 0 And BlackCard = 0 Then
-            Return RedCard
+        If FirstSuitCard > 0 And SecondSuitCard = 0 Then
+            Return FirstSuitCard
         End If
 
         ' Same rule for the black pair: the club is returned when the Values are equal, and 0 when
         ' neither suit is held.
-        If Cards(RedCard).Value <= Cards(BlackCard).Value Then
-            Return RedCard
+        If Cards(FirstSuitCard).Value <= Cards(SecondSuitCard).Value Then
+            Return FirstSuitCard
         End If
 
 
-        Return BlackCard
+        Return SecondSuitCard
 
     End Function
 
@@ -189,7 +187,7 @@ Friend Module ModCardFunctions
                 If Cards(index).Value = ModVars.ValueForPlaying.Ten Then
                     If Cards(index).TheSuit = WhichSuit Then
                         If Cards(index + 1).CardPlayed = True And Cards(index + 2).CardPlayed = True And Cards(index + 3).CardPlayed = True And Cards(index + 4).CardPlayed = True Then
-                            Return CType(index, Short)
+                            Return index
                         End If
                     End If
                 End If
@@ -515,7 +513,7 @@ Friend Module ModCardFunctions
             If Cards(index).Position = WhichBot Then
                 If Cards(index).TheSuit = Cards(CardPlayed).TheSuit Then
                     If Cards(index).Value < Cards(CardPlayed).Value Then
-                        Return CType(index, Short)
+                        Return index
                     End If
                 End If
             End If
@@ -526,12 +524,9 @@ Friend Module ModCardFunctions
     End Function
 
     ''' <summary>
-    ''' Ranks from Ace down to Two, and within a rank the first index wins. LowestCard is never
-    ''' changed, so an empty hand gives 0.
+    ''' Ranks from Ace down to Two, and within a rank the first index wins. An empty hand gives 0.
     ''' </summary>
     Public Function GetHighestCardHand(ByVal WhichBot As ModVars.Players) As Short
-
-        Dim LowestCard As Short = 0
 
         Dim index As Short
 
@@ -656,7 +651,7 @@ Friend Module ModCardFunctions
             End If
         Next
 
-        Return LowestCard
+        Return 0
 
     End Function
     ''' <summary>
