@@ -6,40 +6,40 @@ Module Modstratagies
 
     ''' <summary>
     ''' Leads the highest rank held. All four suits are tried for an ace before any king, so an ace
-    ''' in suit 3 goes ahead of a king in suit 0. The ranks run down to the ten, then the lowest
+    ''' of spades goes ahead of a king of diamonds. The ranks run down to the ten, then the lowest
     ''' card in hand.
     ''' </summary>
     Public Sub StrategyFirstCardToWin(ByVal Who As ModVars.Players)
         Dim Suit As Byte
-        For Suit = 0 To 3
+        For Suit = Suits.Diamonds To Suits.Spades
             FirstCard = CheckForAce(Who, Suit)
             If FirstCard > 0 Then
                 PlayEm(Who, 1)
                 Exit Sub
             End If
         Next
-        For Suit = 0 To 3
+        For Suit = Suits.Diamonds To Suits.Spades
             FirstCard = CanPlayKing(Who, Suit)
             If FirstCard > 0 Then
                 PlayEm(Who, 1)
                 Exit Sub
             End If
         Next
-        For Suit = 0 To 3
+        For Suit = Suits.Diamonds To Suits.Spades
             FirstCard = CanPlayQueen(Who, Suit)
             If FirstCard > 0 Then
                 PlayEm(Who, 1)
                 Exit Sub
             End If
         Next
-        For Suit = 0 To 3
+        For Suit = Suits.Diamonds To Suits.Spades
             FirstCard = CanPlayJack(Who, Suit)
             If FirstCard > 0 Then
                 PlayEm(Who, 1)
                 Exit Sub
             End If
         Next
-        For Suit = 0 To 3
+        For Suit = Suits.Diamonds To Suits.Spades
             FirstCard = CanPlayTen(Who, Suit)
             If FirstCard > 0 Then
                 PlayEm(Who, 1)
@@ -232,21 +232,21 @@ Module Modstratagies
     ''' </summary>
     Public Sub StrategyFirstCardLose(ByVal Who As ModVars.Players)
         Dim Suit As Byte
-        For Suit = 0 To 3
+        For Suit = Suits.Diamonds To Suits.Spades
             FirstCard = CheckForTwo(Who, Suit)
             If FirstCard > 0 Then
                 PlayEm(Who, 1)
                 Exit Sub
             End If
         Next
-        For Suit = 0 To 3
+        For Suit = Suits.Diamonds To Suits.Spades
             FirstCard = CheckForThree(Who, Suit)
             If FirstCard > 0 Then
                 PlayEm(Who, 1)
                 Exit Sub
             End If
         Next
-        For Suit = 0 To 3
+        For Suit = Suits.Diamonds To Suits.Spades
             FirstCard = CheckForFour(Who, Suit)
             If FirstCard > 0 Then
                 PlayEm(Who, 1)

@@ -7,12 +7,11 @@ Public Class Table
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
 
         'fill the background with A simple Linear blend
-        Dim g As System.Drawing.Graphics = e.Graphics
         ' The gradient runs across the form's width, tilted by the 23 pixel drop, and fills the
         ' whole client area.
         Dim lgb As New LinearGradientBrush(New System.Drawing.Point(0, 0), New System.Drawing.Point(Me.Width, 23), Color.DarkGreen, Color.MediumSpringGreen)
 
-        g.FillRectangle(lgb, Me.ClientRectangle)
+        e.Graphics.FillRectangle(lgb, Me.ClientRectangle)
         lgb.Dispose()
 
     End Sub
@@ -368,9 +367,8 @@ Public Class Table
 
     Private Sub EnterYourNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnterYourNameToolStripMenuItem.Click
 
-        Dim s As String = "Please enter your name."
         ' InputBox returns an empty string on Cancel, and then the stored name is kept.
-        Dim TheName As String = InputBox(s)
+        Dim TheName As String = InputBox("Please enter your name.")
         If TheName = "" Then Exit Sub
 
         My.Settings.PlayerName = TheName
@@ -381,8 +379,7 @@ Public Class Table
     End Sub
 
     Private Sub EnterWestNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnterWestNameToolStripMenuItem.Click
-        Dim s As String = "Please enter West's name."
-        Dim TheName As String = InputBox(s)
+        Dim TheName As String = InputBox("Please enter West's name.")
         If TheName = "" Then Exit Sub
 
         My.Settings.WestName = TheName
@@ -391,8 +388,7 @@ Public Class Table
     End Sub
 
     Private Sub EnterNorthNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnterNorthNameToolStripMenuItem.Click
-        Dim s As String = "Please enter partner's name."
-        Dim TheName As String = InputBox(s)
+        Dim TheName As String = InputBox("Please enter partner's name.")
         If TheName = "" Then Exit Sub
 
         My.Settings.PartnerName = TheName
@@ -461,7 +457,7 @@ Public Class Table
             If RandomCard <> 0 Then
                 If Cards(RandomCard).Position = Players.TheDeck Then
                     'use the card value rather than the name
-                    SingleCard = CShort(RandomCard)
+                    SingleCard = RandomCard
                     rndChecked = True
                 End If
             End If
