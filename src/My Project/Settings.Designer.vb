@@ -12,6 +12,15 @@ Namespace My
             End Get
         End Property
 
+        ' Under Mono, Save writes a setting that was never assigned as an empty value, which reads
+        ' back blank on the next start. Assigning each value to itself makes Save write it.
+        Public Overrides Sub Save()
+            For Each Value As Global.System.Configuration.SettingsPropertyValue In Me.PropertyValues
+                Value.PropertyValue = Value.PropertyValue
+            Next
+            MyBase.Save()
+        End Sub
+
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("Player")> _
         Public Property PlayerName() As String

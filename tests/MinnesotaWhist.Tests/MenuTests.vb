@@ -29,6 +29,11 @@ Public Class MenuTests
         OnGameThread(Sub()
                          Dim T = TheTable()
                          Captions.Clear()
+                         ' From a new user's settings: each at its default and never assigned.
+                         For Each Setting As Configuration.SettingsProperty In MySettings.Default.Properties
+                             MySettings.Default.PropertyValues.Remove(Setting.Name)
+                             MySettings.Default.PropertyValues.Add(New Configuration.SettingsPropertyValue(Setting))
+                         Next
                          T.SlowToolStripMenuItem.PerformClick()
                          Assert.Equal(500, New MySettings().Speed)
                          T.FastToolStripMenuItem.PerformClick()
@@ -39,6 +44,9 @@ Public Class MenuTests
                          Assert.True(New MySettings().NoSound)
                          T.FullSoundToolStripMenuItem.PerformClick()
                          Assert.False(New MySettings().NoSound)
+                         ' A setting still at its default is saved as its default, not as a blank.
+                         Dim Saved As New MySettings()
+                         Assert.Equal({"Player", "West"}, {Saved.PlayerName, Saved.WestName})
                          Assert.Equal({"Cards play slowly", "Cards play faster", "Cards at medium speed", "Cards play with no sound", "Full sound effects."}, Captions)
                      End Sub)
     End Sub
